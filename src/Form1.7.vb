@@ -3,12 +3,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const WM_DEVICECHANGE As Integer = 537
-
-    <DllImport("AHid.dll", EntryPoint:="AHid_Read", CallingConvention:=CallingConvention.Cdecl)>
-    Public Shared Function AHid_Read(ByVal Intf As IntPtr, ByVal Buffer() As Byte, ByVal BytesToRead As UInteger, ByRef BytesRead As UInteger) As Integer
-    End Function
-
     'Required by the Windows Form Designer
 
     Protected Sub Dlg_OnDataReceived(ByRef m As System.Windows.Forms.Message)
