@@ -401,7 +401,7 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub btnFil7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFil7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFil7.Click
 
         If IsNumeric(txtDP7.Text) Then
             If CInt(txtDP7.Text) < 101 Then
@@ -663,7 +663,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub btnMySet_Click(sender As Object, e As EventArgs)
+    Private Sub btnMySet_Click(sender As Object, e As EventArgs) Handles btnMySet.Click
         My.Settings.Save()
     End Sub
     Private Sub btnTrain_Click(sender As Object, e As EventArgs) Handles btnTrain.Click

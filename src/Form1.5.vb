@@ -97,7 +97,7 @@ Partial Public Class Form1
     ''' Writes "False" to the connect flag in the shared Focuser profile under the stepper driver
     ''' ID.
     ''' </summary>
-    Private Sub btn_ascom_reset_Click(sender As Object, e As EventArgs)
+    Private Sub btn_ascom_reset_Click(sender As Object, e As EventArgs) Handles btn_ascom_reset.Click
         Dim p As New Profile
         p.DeviceType = "Focuser"
         p.WriteValue(s_csDriverID_stepper, "S_AscomConnect_Focus", "False")
@@ -135,10 +135,6 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub btnFocusOut_MouseDown(sender As Object, e As MouseEventArgs) Handles btnFocusOut.MouseDown
-
-    End Sub
-
     Private Sub trkDew2_MouseUp(sender As Object, e As MouseEventArgs) Handles trkDew2.MouseUp
         lblDew2.Text = trkDew2.Value & "%"
         Dim reponse As UInteger
@@ -164,67 +160,67 @@ Partial Public Class Form1
     ''' The trackbar value is set before Checked, so if CheckedChanged fires, its handler reads the
     ''' new value.
     ''' </summary>
-    Private Sub btn_d2_0_Click(sender As Object, e As EventArgs)
+    Private Sub btn_d2_0_Click(sender As Object, e As EventArgs) Handles btn_d2_0.Click
         trkDew2.Value = 0
         swiD2.Checked = False
         lblDew2.Text = "0%"
     End Sub
 
-    Private Sub btn_dew2_25_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew2_25_Click(sender As Object, e As EventArgs) Handles btn_dew2_25.Click
         trkDew2.Value = 25
         swiD2.Checked = True
         lblDew2.Text = "25%"
     End Sub
 
-    Private Sub btn_dew2_50_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew2_50_Click(sender As Object, e As EventArgs) Handles btn_dew2_50.Click
         trkDew2.Value = 50
         swiD2.Checked = True
         lblDew2.Text = "50%"
     End Sub
 
-    Private Sub btn_dew2_75_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew2_75_Click(sender As Object, e As EventArgs) Handles btn_dew2_75.Click
         trkDew2.Value = 75
         swiD2.Checked = True
         lblDew2.Text = "75%"
     End Sub
 
-    Private Sub btn_dew2_100_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew2_100_Click(sender As Object, e As EventArgs) Handles btn_dew2_100.Click
         trkDew2.Value = 100
         swiD2.Checked = True
         lblDew2.Text = "100%"
     End Sub
 
-    Private Sub btn_d3_0_Click(sender As Object, e As EventArgs)
+    Private Sub btn_d3_0_Click(sender As Object, e As EventArgs) Handles btn_d3_0.Click
         trkDew3.Value = 0
         swiD3.Checked = False
         lblDew3.Text = "0%"
     End Sub
 
-    Private Sub btn_dew3_25_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew3_25_Click(sender As Object, e As EventArgs) Handles btn_dew3_25.Click
         trkDew3.Value = 25
         swiD3.Checked = True
         lblDew3.Text = "25%"
     End Sub
 
-    Private Sub btn_dew3_50_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew3_50_Click(sender As Object, e As EventArgs) Handles btn_dew3_50.Click
         trkDew3.Value = 50
         swiD3.Checked = True
         lblDew3.Text = "50%"
     End Sub
 
-    Private Sub btn_dew3_75_Click(sender As Object, e As EventArgs)
+    Private Sub btn_dew3_75_Click(sender As Object, e As EventArgs) Handles btn_dew3_75.Click
         trkDew3.Value = 75
         swiD3.Checked = True
         lblDew3.Text = "75%"
     End Sub
 
-    Private Sub brn_dew3_100_Click(sender As Object, e As EventArgs)
+    Private Sub brn_dew3_100_Click(sender As Object, e As EventArgs) Handles brn_dew3_100.Click
         trkDew3.Value = 100
         swiD3.Checked = True
         lblDew3.Text = "100%"
     End Sub
 
-    Private Sub swi_AOT_CheckedChanged(sender As Object)
+    Private Sub swi_AOT_CheckedChanged(sender As Object) Handles swi_AOT.CheckedChanged
         If swi_AOT.Checked Then
             Me.TopMost = True
 
@@ -541,7 +537,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub btnFocusOut_MouseDown(sender As Object, e As EventArgs)
+    Private Sub btnFocusOut_MouseDown(sender As Object, e As EventArgs) Handles btnFocusOut.MouseDown
 
 
         Dim fpout As Profile

@@ -575,7 +575,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub txtFil7_Leave(sender As Object, e As EventArgs)
+    Private Sub txtFil7_Leave(sender As Object, e As EventArgs) Handles txtFil7.Leave
 
         ' Filter name error trap routine
 
@@ -628,7 +628,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Follows the ASCOM focuser driver. A request shows up as S_APOS differing from S_CPOS.
     ''' </summary>
-    Private Sub tmr_ascom_focus_Tick(sender As Object, e As EventArgs)
+    Private Sub tmr_ascom_focus_Tick(sender As Object, e As EventArgs) Handles tmr_ascom_focus.Tick
 
         Dim P As New Profile                           ' New Pro switch profile
         P.DeviceType = "Focuser"                       ' Set type
@@ -660,7 +660,7 @@ Partial Public Class Form1
     ''' Copies power, dew heater and dew level state from the ASCOM switch profile onto the
     ''' controls.
     ''' </summary>
-    Private Sub tmr_ascom_switch_Tick(sender As Object, e As EventArgs)
+    Private Sub tmr_ascom_switch_Tick(sender As Object, e As EventArgs) Handles tmr_ascom_switch.Tick
 
 
         Dim P As New Profile                           ' New Pro switch profile
@@ -815,8 +815,20 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Keeps each pipe's attach flag in step with what AHid_Attached answers for that pipe.
+    ''' </summary>
     Protected Sub Dlg_OnDeviceChange(ByRef m As Message)
-
+        Dim wparam As UInteger = m.WParam.ToInt64() And UInteger.MaxValue
+        Dim lparam As UInteger = m.LParam.ToInt64() And UInteger.MaxValue
+        Select Case AHid_Attached(_OBS_OUT_PIPE, wparam, lparam)
+            Case AHID_DEVICE_ATTACHED : _attached1 = True
+            Case AHID_DEVICE_REMOVED : _attached1 = False
+        End Select
+        Select Case AHid_Attached(_OBS_IN_PIPE, wparam, lparam)
+            Case AHID_DEVICE_ATTACHED : _attached2 = True
+            Case AHID_DEVICE_REMOVED : _attached2 = False
+        End Select
     End Sub
 
 End Class

@@ -228,6 +228,7 @@ int AHid_Register(void **intf, unsigned vid, unsigned pid, int mi, unsigned char
     p->vid = vid;
     p->pid = pid;
     p->type = type;
+    if (type == 0) queue_count = 0;     /* a new input pipe reads no reply of an earlier one */
     *intf = p;
     return AHID_OK;
 }
