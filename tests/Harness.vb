@@ -3,6 +3,9 @@ Imports System.Reflection
 Imports System.Threading
 Imports ASCOM.Utilities
 
+' The tests share the process's settings (MHP_DEVICE, ASCOM_PROFILE), so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Every test runs on this one UI thread, as the program's own thread: Form1's default instance,
 ''' its timers and the hub's posted messages all belong to it.
@@ -81,19 +84,22 @@ Public MustInherit Class HubTest
     End Sub
 
     ''' <summary>
-    ''' Starts the main window on the UI thread, runs the test on it and closes it.
+    ''' Starts the main window on the UI thread, runs the test on it and closes it. Message boxes
+    ''' shown while it starts are answered and their texts kept in startMessages.
     ''' </summary>
-    Protected Sub OnWindow(body As Action(Of Form1), Optional profileReady As Boolean = True)
-        If profileReady Then DriversDisconnected()
+    Protected Sub OnWindow(body As Action(Of Form1), Optional startMessages As List(Of String) = Nothing)
+        If startMessages Is Nothing Then DriversDisconnected()
         Ui.Run(Sub()
                    Dim frm As Form1 = New Starter().MainWindow()
                    Try
-                       frm.Show()
+                       Dim texts As List(Of String) = Answer(Sub() frm.Show())
+                       If startMessages IsNot Nothing Then startMessages.AddRange(texts)
                        Pump(Function() frm.Visible)
                        body(frm)
                    Finally
                        frm.Dispose()
-                       Global.Mount_Hub_Pro_V4.My.MySettings.Default.Reload()
+                       Application.DoEvents()
+                       Global.Mount_Hub_Pro_V4.My.MySettings.Default.Reset()
                    End Try
                End Sub)
     End Sub
