@@ -437,8 +437,8 @@ Partial Public Class Form1
                         Application.DoEvents()
                     End While
                     lblCurrPos.Text = oldpos
-                    fp.WriteValue(s_csDriverID_stepper, "S_CPOS", CStr(steppos))
-                    fp.WriteValue(s_csDriverID_stepper, "S_APOS", CStr(steppos))
+                    fp.WriteValue(s_csDriverID_stepper, "S_CPOS", CStr(oldpos))
+                    fp.WriteValue(s_csDriverID_stepper, "S_APOS", CStr(oldpos))
                 End If
 
                 Application.DoEvents()
@@ -652,8 +652,8 @@ Partial Public Class Form1
                         Application.DoEvents()
                     End While
                     lblCurrPos.Text = oldpos
-                    fpout.WriteValue(s_csDriverID_stepper, "S_CPOS", CStr(steppos))
-                    fpout.WriteValue(s_csDriverID_stepper, "S_APOS", CStr(steppos))
+                    fpout.WriteValue(s_csDriverID_stepper, "S_CPOS", CStr(oldpos))
+                    fpout.WriteValue(s_csDriverID_stepper, "S_APOS", CStr(oldpos))
                 End If
 
                 Application.DoEvents()
