@@ -695,26 +695,26 @@ Partial Public Class Form1
         If dew3_state = False And d3 = 1 Then swiD3.Checked = True
         If dew3_state = True And d3 = 0 Then swiD3.Checked = False
 
-        ' Levels outside 0-100 are ignored. Setting Value from code raises no MouseUp, so this
-        ' updates the slider and label without sending an &HFA command.
+        ' Levels outside 0-100 are ignored. Setting Value from code raises no MouseUp, so the
+        ' slider's MouseUp handler is called to show the level and send it to the hub.
         If trkDew1.Value <> d1v Then
             If d1v >= 0 And d1v < 101 Then
                 trkDew1.Value = d1v
-                lblDew1.Text = d1v & "%"
+                trkDew1_MouseUp(trkDew1, Nothing)
             End If
         End If
 
         If trkDew2.Value <> d2v Then
             If d2v >= 0 And d2v < 101 Then
                 trkDew2.Value = d2v
-                lblDew2.Text = d2v & "%"
+                trkDew2_MouseUp(trkDew2, Nothing)
             End If
         End If
 
         If trkDew3.Value <> d3v Then
             If d3v >= 0 And d3v < 101 Then
                 trkDew3.Value = d3v
-                lblDew3.Text = d3v & "%"
+                trkDew3_MouseUp(trkDew3, Nothing)
             End If
         End If
 
