@@ -325,6 +325,7 @@ Partial Public Class Form1
         End If
 
         Dim reponse As UInteger
+        RespCode = 0 ' each wait below ends on this move's own reply, not on an earlier one
 
         Dim high As Byte
         Dim low As Byte
@@ -553,6 +554,7 @@ Partial Public Class Form1
 
 
         Dim reponse As UInteger
+        RespCode = 0 ' each wait below ends on this move's own reply, not on an earlier one
 
 
         Dim high As Byte

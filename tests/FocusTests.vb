@@ -29,11 +29,14 @@ Public Class FocusTests
                      Assert.NotEqual(0, Hub("reverse"))
                      Assert.Equal("5020", frm.lblCurrPos.Text)
                      Assert.Equal("5020", Profiled("S_CPOS"))
+                     Mouse(frm.btnFocusOut, "MouseDown")
+                     Assert.Equal("5040", frm.lblCurrPos.Text)
+                     Assert.Equal("5040", Profiled("S_CPOS"))
 
                      Mouse(frm.btnFocusIn, "MouseDown")
-                     Assert.Equal(5000, Hub("position"))
-                     Assert.Equal("5000", frm.lblCurrPos.Text)
-                     Assert.Equal("5000", Profiled("S_CPOS"))
+                     Assert.Equal(5020, Hub("position"))
+                     Assert.Equal("5020", frm.lblCurrPos.Text)
+                     Assert.Equal("5020", Profiled("S_CPOS"))
                  End Sub)
     End Sub
 
@@ -93,9 +96,10 @@ Public Class FocusTests
                      Assert.Equal("6000", frm.lblCurrPos.Text)
                      Assert.Equal("6000", Profiled("S_CPOS"))
 
-                     frm.txtPre1.Text = "5500"
+                     frm.txtPre1.Text = "6500"
                      Click(frm.btnGo1)
-                     Assert.Equal(5500, Hub("position"))
+                     Assert.Equal(6500, Hub("position"))
+                     Assert.Equal("6500", frm.lblCurrPos.Text)
 
                      frm.txtNewPos.Text = "1234"
                      Click(frm.btnPosSet)
