@@ -85,6 +85,17 @@ Namespace Microsoft.VisualBasic.PowerPacks
             If Parent IsNot Nothing Then AddHandler Parent.Paint, AddressOf DrawShapes
         End Sub
 
+        ''' <summary>
+        ''' The shapes scale with the form, as the controls around them do.
+        ''' </summary>
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each s As Shape In Shapes.Items
+                s.Location = New Point(CInt(s.Location.X * factor.Width), CInt(s.Location.Y * factor.Height))
+                s.Size = New Size(CInt(s.Size.Width * factor.Width), CInt(s.Size.Height * factor.Height))
+            Next
+        End Sub
+
         Private Sub DrawShapes(sender As Object, e As PaintEventArgs)
             For Each s As Shape In Shapes.Items
                 s.Draw(e.Graphics)
