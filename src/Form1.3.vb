@@ -658,6 +658,8 @@ Partial Public Class Form1
             Else
                 lblDewAmp3.Text = Format(dew3, "###.00") + "A"
             End If
+        Else
+            lblDewAmp3.Text = "0A"
         End If
         ' USB current is read on every tick, whatever the dew states are.
         RespCode = 0

@@ -547,6 +547,7 @@ Partial Public Class Form1
                 btn_Timer1.Text = "Start Timer"
                 lblhh1.Text = "00"
                 lblmm1.Text = "00"
+                hh1 = 0 : mm1 = 0
                 Call Application.DoEvents()
             Else
                 ' Rebuilds the display from the remaining count: 89 left gives hh1 = 1 and mm1 =
@@ -572,6 +573,7 @@ Partial Public Class Form1
                 btn_timer2.Text = "Start Timer"
                 lblhh2.Text = "00"
                 lblmm2.Text = "00"
+                hh2 = 0 : mm2 = 0
                 Call Application.DoEvents()
             Else
                 hh2 = Math.Floor(timer2_per / 60)
@@ -595,6 +597,7 @@ Partial Public Class Form1
                 btn_timer3.Text = "Start Timer"
                 lblhh3.Text = "00"
                 lblmm3.Text = "00"
+                hh3 = 0 : mm3 = 0
                 Call Application.DoEvents()
             Else
                 hh3 = Math.Floor(timer3_per / 60)
@@ -618,6 +621,7 @@ Partial Public Class Form1
                 btn_timer4.Text = "Start Timer"
                 lblhh4.Text = "00"
                 lblmm4.Text = "00"
+                hh4 = 0 : mm4 = 0
 
                 Call Application.DoEvents()
             Else

@@ -158,7 +158,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The trackbar value is set before Checked, so if CheckedChanged fires, its handler reads the
-    ''' new value.
+    ''' new value. A heater that is already on gets the new level from its slider's MouseUp handler.
     ''' </summary>
     Private Sub btn_d2_0_Click(sender As Object, e As EventArgs) Handles btn_d2_0.Click
         trkDew2.Value = 0
@@ -168,25 +168,25 @@ Partial Public Class Form1
 
     Private Sub btn_dew2_25_Click(sender As Object, e As EventArgs) Handles btn_dew2_25.Click
         trkDew2.Value = 25
-        swiD2.Checked = True
+        If swiD2.Checked Then trkDew2_MouseUp(trkDew2, Nothing) Else swiD2.Checked = True
         lblDew2.Text = "25%"
     End Sub
 
     Private Sub btn_dew2_50_Click(sender As Object, e As EventArgs) Handles btn_dew2_50.Click
         trkDew2.Value = 50
-        swiD2.Checked = True
+        If swiD2.Checked Then trkDew2_MouseUp(trkDew2, Nothing) Else swiD2.Checked = True
         lblDew2.Text = "50%"
     End Sub
 
     Private Sub btn_dew2_75_Click(sender As Object, e As EventArgs) Handles btn_dew2_75.Click
         trkDew2.Value = 75
-        swiD2.Checked = True
+        If swiD2.Checked Then trkDew2_MouseUp(trkDew2, Nothing) Else swiD2.Checked = True
         lblDew2.Text = "75%"
     End Sub
 
     Private Sub btn_dew2_100_Click(sender As Object, e As EventArgs) Handles btn_dew2_100.Click
         trkDew2.Value = 100
-        swiD2.Checked = True
+        If swiD2.Checked Then trkDew2_MouseUp(trkDew2, Nothing) Else swiD2.Checked = True
         lblDew2.Text = "100%"
     End Sub
 
@@ -198,25 +198,25 @@ Partial Public Class Form1
 
     Private Sub btn_dew3_25_Click(sender As Object, e As EventArgs) Handles btn_dew3_25.Click
         trkDew3.Value = 25
-        swiD3.Checked = True
+        If swiD3.Checked Then trkDew3_MouseUp(trkDew3, Nothing) Else swiD3.Checked = True
         lblDew3.Text = "25%"
     End Sub
 
     Private Sub btn_dew3_50_Click(sender As Object, e As EventArgs) Handles btn_dew3_50.Click
         trkDew3.Value = 50
-        swiD3.Checked = True
+        If swiD3.Checked Then trkDew3_MouseUp(trkDew3, Nothing) Else swiD3.Checked = True
         lblDew3.Text = "50%"
     End Sub
 
     Private Sub btn_dew3_75_Click(sender As Object, e As EventArgs) Handles btn_dew3_75.Click
         trkDew3.Value = 75
-        swiD3.Checked = True
+        If swiD3.Checked Then trkDew3_MouseUp(trkDew3, Nothing) Else swiD3.Checked = True
         lblDew3.Text = "75%"
     End Sub
 
     Private Sub brn_dew3_100_Click(sender As Object, e As EventArgs) Handles brn_dew3_100.Click
         trkDew3.Value = 100
-        swiD3.Checked = True
+        If swiD3.Checked Then trkDew3_MouseUp(trkDew3, Nothing) Else swiD3.Checked = True
         lblDew3.Text = "100%"
     End Sub
 
@@ -325,7 +325,7 @@ Partial Public Class Form1
         End If
 
         Dim reponse As UInteger
-        RespCode = 0 ' each wait below ends on this move's own reply, not on an earlier one
+        RespCode = 0 : Timeout = False ' each wait below ends on this move's own reply or timeout, not on an earlier one
 
         Dim high As Byte
         Dim low As Byte
@@ -554,7 +554,7 @@ Partial Public Class Form1
 
 
         Dim reponse As UInteger
-        RespCode = 0 ' each wait below ends on this move's own reply, not on an earlier one
+        RespCode = 0 : Timeout = False ' each wait below ends on this move's own reply or timeout, not on an earlier one
 
 
         Dim high As Byte

@@ -94,7 +94,7 @@ Partial Public Class Form1
         ' The wait loops below pump DoEvents, so this timer could tick in the middle of a move; it
         ' stays stopped until the move has finished.
         tmrTempHum.Stop()
-        RespCode = 0 ' each wait below ends on this move's own reply, not on an earlier one
+        RespCode = 0 : Timeout = False ' each wait below ends on this move's own reply or timeout, not on an earlier one
 
         ' Inverts the slider so a faster setting gives a shorter delay, e.g. a slider value of 80
         ' gives 25.

@@ -87,8 +87,15 @@ Public Class NSTextBox
     Inherits TextBox
 End Class
 
+''' <summary>
+''' Keeps the designer's height; TrackBar's AutoSize would make it 45 high, over the boxes below it.
+''' </summary>
 Public Class NSTrackBar
     Inherits TrackBar
+
+    Public Sub New()
+        AutoSize = False
+    End Sub
 End Class
 
 ''' <summary>

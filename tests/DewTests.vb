@@ -20,6 +20,16 @@ Public Class DewTests
                         frm.trkDew3.Value = 40
                         frm.swiD3.Checked = True
                         Assert.Equal(20, Hub("dew3_level"))
+
+                        Hub("dew3_amps") = 0.5
+                        frm.tmrTempHum.Interval = 100
+                        Wait(Function() frm.lblDewAmp3.Text <> "0A", "heater 3's current")
+                        frm.tmrTempHum.Stop()
+                        frm.swiD3.Checked = False
+                        Hub("usb_amps") = 0.35
+                        frm.tmrTempHum.Start()
+                        Wait(Function() frm.lblUSBAmps.Text <> "0000mA", "a reading after heater 3 is off")
+                        Assert.Equal("0A", frm.lblDewAmp3.Text)
                     End Sub)
     End Sub
 
@@ -38,6 +48,9 @@ Public Class DewTests
                         Assert.Equal(50, frm.trkDew2.Value)
                         Assert.Equal("50%", frm.lblDew2.Text)
                         Assert.Equal(127, Hub("dew2_power"))
+                        Click(frm.btn_dew2_75)
+                        Assert.Equal("75%", frm.lblDew2.Text)
+                        Assert.Equal(191, Hub("dew2_power"))
                         Click(frm.btn_d2_0)
                         Assert.False(frm.swiD2.Checked)
                         Assert.Equal(0, Hub("dew2_power"))

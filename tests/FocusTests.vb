@@ -37,6 +37,14 @@ Public Class FocusTests
                      Assert.Equal(5020, Hub("position"))
                      Assert.Equal("5020", frm.lblCurrPos.Text)
                      Assert.Equal("5020", Profiled("S_CPOS"))
+
+                     ' tmrTimeout ticks with no wait running; the next move still waits for its reply.
+                     Dim timeout As Reflection.FieldInfo = GetType(Form1).GetField("Timeout", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                     frm.tmrTimeout.Interval = 100
+                     Wait(Function() CBool(timeout.GetValue(frm)), "a timeout with no wait running")
+                     Mouse(frm.btnFocusIn, "MouseDown")
+                     Assert.Equal("5000", frm.lblCurrPos.Text)
+                     Assert.Equal("5000", Profiled("S_CPOS"))
                  End Sub)
     End Sub
 

@@ -91,6 +91,8 @@ Public Class PowerTests
                         Assert.Equal(0, Hub("port1"))
                         Assert.Equal("00", frm.lblmm1.Text)
                         Assert.Equal("Start Timer", frm.btn_Timer1.Text)
+                        Click(frm.btn_Timer1)
+                        Assert.Equal(0, Hub("port1"))
                     End Sub)
     End Sub
 

@@ -41,6 +41,9 @@ Public Class SettingsTests
                         Assert.Equal("0.1", saved.LP1)
                         Assert.True(saved.ENG1)
                         Assert.Equal("01", saved.P1H)
+                        Assert.Equal("0.0", saved.LP2)
+                        Assert.Equal("Power3", saved.Port3Name)
+                        Assert.Equal("C", saved.TempUnit)
                     End Sub)
     End Sub
 End Class
