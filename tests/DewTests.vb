@@ -24,6 +24,7 @@ Public Class DewTests
                         Hub("dew3_amps") = 0.5
                         frm.tmrTempHum.Interval = 100
                         Wait(Function() frm.lblDewAmp3.Text <> "0A", "heater 3's current")
+                        ' A 100 ms poll would run inside the switch's wait and take its reply.
                         frm.tmrTempHum.Stop()
                         frm.swiD3.Checked = False
                         Hub("usb_amps") = 0.35

@@ -2,8 +2,7 @@ Namespace My
 
     Partial Friend NotInheritable Class MySettings
 
-        ' Mono writes a setting still at its default as an empty value; giving each its own value
-        ' makes Save write the default.
+        ' Under Mono a setting still at its default is saved empty unless it is given its own value.
         Private Sub MySettings_SettingsSaving(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
             For Each v As Configuration.SettingsPropertyValue In PropertyValues
                 v.PropertyValue = v.PropertyValue
