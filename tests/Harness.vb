@@ -160,7 +160,7 @@ Public MustInherit Class HubTest
     ''' <summary>
     ''' Runs the action and answers each message box that it shows; returns their texts.
     ''' </summary>
-    Protected Shared Function Answer(act As Action, Optional result As DialogResult = DialogResult.OK) As List(Of String)
+    Protected Shared Function Answer(act As Action) As List(Of String)
         Dim texts As New List(Of String)
         Using t As New Windows.Forms.Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
@@ -168,7 +168,7 @@ Public MustInherit Class HubTest
                                        If Not f.Modal Then Continue For
                                        Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        texts.Add(If(field Is Nothing, f.Controls("Label1").Text, CStr(field.GetValue(f))))
-                                       f.DialogResult = result
+                                       f.DialogResult = DialogResult.OK
                                        Exit For
                                    Next
                                End Sub
