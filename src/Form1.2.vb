@@ -396,6 +396,8 @@ Partial Public Class Form1
             If _connected1 = False Or _connected2 = False Then
                 MessageBox.Show("No Mount Hub Pro Controller Detected.", AppName, MessageBoxButtons.OK)
                 isconnected = False 'this will prevent any "send" 
+                btnConnect.Text = "Connect"
+                btnExit.Visible = True
                 Exit Sub
             End If
             btnConnect.Text = "Connected"
@@ -414,13 +416,15 @@ Partial Public Class Form1
             Timeout = False
             tmrTimeout.Enabled = True
             tmrTimeout.Start()
-            ' The loop leaves only when RespCode becomes 199. DoEvents keeps the form and its
-            ' timers processing messages while it spins.
+            ' The loop leaves when RespCode becomes 199, or after saying so on a timeout. DoEvents
+            ' keeps the form and its timers processing messages while it spins.
             While RespCode <> 199
                 Application.DoEvents()
                 If Timeout Then
+                    Timeout = False
                     lblTimeoutSrc.Text = "2"
                     MsgBox("MHP detected but not responding.", MsgBoxStyle.Critical, AppName)
+                    Exit While
                 End If
 
             End While
@@ -692,37 +696,42 @@ Partial Public Class Form1
 
         End Try
 
-        ' This must come before S_APOS is overwritten with S_CPOS. With DeviceType still "Switch",
-        ' these keys would be looked up under the switch tree instead.
-        conform.DeviceType = "Focuser"
-        ' We need to make sure that the ASCOM positions are correctly set tp what they were when we quit!
-        conform.WriteValue(s_csDriverID_stepper, "S_APOS", conform.GetValue(s_csDriverID_stepper, "S_CPOS")) 'If the ascom value is assumed to be current.
+        Try
+            ' This must come before S_APOS is overwritten with S_CPOS. With DeviceType still "Switch",
+            ' these keys would be looked up under the switch tree instead.
+            conform.DeviceType = "Focuser"
+            ' We need to make sure that the ASCOM positions are correctly set tp what they were when we quit!
+            conform.WriteValue(s_csDriverID_stepper, "S_APOS", conform.GetValue(s_csDriverID_stepper, "S_CPOS")) 'If the ascom value is assumed to be current.
 
-        'We need to test and see if the ASCOM dirver is connected when MHP starts, if it is not then we need to set the value to false or it will cause the switch and other ascoms not to initialise 
-        If CStr(conform.GetValue(s_csDriverID_stepper, "S_AscomConnect_Focus")) = "True" Then
+            'We need to test and see if the ASCOM dirver is connected when MHP starts, if it is not then we need to set the value to false or it will cause the switch and other ascoms not to initialise 
+            If CStr(conform.GetValue(s_csDriverID_stepper, "S_AscomConnect_Focus")) = "True" Then
+                'Need to pop up an input box to see if we are actually connected, occasionally MHP thinks it is connected but it isn't
+                If MessageBox.Show("MHP thinks ASCOM Focus driver is connected.  Is this the case?!", AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
+                    ' Only a "No" answer clears the stored flag; "Yes" leaves the profile as found.
+                    conform.WriteValue(s_csDriverID_stepper, "S_AscomConnect_Focus", "False")
+                End If
+            End If
+
+            conform.DeviceType = "Switch"
             'Need to pop up an input box to see if we are actually connected, occasionally MHP thinks it is connected but it isn't
-            If MessageBox.Show("MHP thinks ASCOM Focus driver is connected.  Is this the case?!", AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
-                ' Only a "No" answer clears the stored flag; "Yes" leaves the profile as found.
-                conform.WriteValue(s_csDriverID_stepper, "S_AscomConnect_Focus", "False")
+            If CStr(conform.GetValue(s_csDriverID_switch, "S_AscomConnect_Switch")) = "True" Then
+                ' Same as for the focuser: only "No" writes "False".
+                If MessageBox.Show("MHP thinks ASCOM Switch driver is connected.  Is this the case?!", AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
+                    'Actually we were just wrong about switch ascom connection, and it's currently false
+                    conform.WriteValue(s_csDriverID_switch, "S_AscomConnect_Switch", "False")
+                End If
             End If
-        End If
-
-        conform.DeviceType = "Switch"
-        'Need to pop up an input box to see if we are actually connected, occasionally MHP thinks it is connected but it isn't
-        If CStr(conform.GetValue(s_csDriverID_switch, "S_AscomConnect_Switch")) = "True" Then
-            ' Same as for the focuser: only "No" writes "False".
-            If MessageBox.Show("MHP thinks ASCOM Switch driver is connected.  Is this the case?!", AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
-                'Actually we were just wrong about switch ascom connection, and it's currently false
-                conform.WriteValue(s_csDriverID_switch, "S_AscomConnect_Switch", "False")
-            End If
-        End If
+        Catch ex As Exception
+            ' A driver whose profile can't be read or written has been reported above, and Load
+            ' carries on without it.
+        End Try
 
     End Sub
 #Disable Warning IDE0051 ' Remove unused private members
     ''' <summary>
     ''' Port 1 sends 100 to switch on and 99 to switch off. Ports 2 to 4 use 98/97, 96/95 and 94/93.
-    ''' Every one of them waits for reply 101, whatever the port or direction. Nothing is sent while
-    ''' startup is True.
+    ''' Every one of them clears RespCode and waits for reply 101, whatever the port or direction.
+    ''' Nothing is sent while startup is True.
     ''' </summary>
     Private Sub swiP1_CheckedChanged(sender As Object) Handles swiP1.CheckedChanged
 #Enable Warning IDE0051 ' Remove unused private members
@@ -731,6 +740,7 @@ Partial Public Class Form1
         If startup = False Then
             If swiP1.Checked Then
 
+                RespCode = 0
                 fillbuffer(100, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -751,6 +761,7 @@ Partial Public Class Form1
                 ' reply or on a timeout. The other three ports behave the same way.
                 power1_state = True
             Else
+                RespCode = 0
                 fillbuffer(99, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -780,6 +791,7 @@ Partial Public Class Form1
         Dim wrote As UInt32
         If startup = False Then
             If swiP2.Checked Then
+                RespCode = 0
                 fillbuffer(98, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -797,6 +809,7 @@ Partial Public Class Form1
                 End While
                 power2_state = True
             Else
+                RespCode = 0
                 fillbuffer(97, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -827,6 +840,7 @@ Partial Public Class Form1
         Dim wrote As UInt32
         If startup = False Then
             If swiP3.Checked Then
+                RespCode = 0
                 fillbuffer(96, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -845,6 +859,7 @@ Partial Public Class Form1
                 End While
                 power3_state = True
             Else
+                RespCode = 0
                 fillbuffer(95, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -872,6 +887,7 @@ Partial Public Class Form1
 
         If startup = False Then
             If swiP4.Checked Then
+                RespCode = 0
                 fillbuffer(94, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
@@ -890,6 +906,7 @@ Partial Public Class Form1
 
                 power4_state = True
             Else
+                RespCode = 0
                 fillbuffer(93, 0, 0, 0, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)

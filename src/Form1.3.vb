@@ -105,9 +105,9 @@ Partial Public Class Form1
         'check for timeout or response
         Do Until RespCode = 30
 
-            ' On timeout, the values read by that command keep what they held. lblTimeoutSrc shows
-            ' which wait expired, numtimeout counts it, and the sequence carries on with the next
-            ' command.
+            ' On timeout, the values read by that command keep what they held, but for the currents,
+            ' which are cleared before each read. lblTimeoutSrc shows which wait expired,
+            ' numtimeout counts it, and the sequence carries on with the next command.
             If Timeout = True Then
 
                 Timeout = False
@@ -369,7 +369,7 @@ Partial Public Class Form1
         emptybuffer()
         tmrTimeout.Interval = 4000
 
-        curr1 = 0.00
+        curr3 = 0.00
 
         Do Until RespCode = 71
 
@@ -440,7 +440,7 @@ Partial Public Class Form1
         emptybuffer()
         tmrTimeout.Interval = 4000
 
-        curr1 = 0.00
+        curr4 = 0.00
         Do Until RespCode = 71
 
             If Timeout = True Then
@@ -573,7 +573,7 @@ Partial Public Class Form1
             emptybuffer()
             tmrTimeout.Interval = 4000
 
-            dew1 = 0.00
+            dew2 = 0.00
             'dew2...
             Do Until RespCode = 72
 
@@ -632,7 +632,7 @@ Partial Public Class Form1
             _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
             emptybuffer()
             tmrTimeout.Interval = 4000
-
+            dew3 = 0.00
 
             Do Until RespCode = 73
 
@@ -692,7 +692,7 @@ Partial Public Class Form1
         emptybuffer()
         tmrTimeout.Interval = 4000
 
-        curr1 = 0.00
+        usbcurr = 0.00
         'get usb amps
         Do Until RespCode = 73
 
@@ -803,9 +803,9 @@ Partial Public Class Form1
             ccon = 1
         End If
 
-        ' steps is a Byte, so txtSteps must hold 0 to 255 to convert. A non-numeric entry sends 0
-        ' on this tick and resets the box to 10 for the next one.
-        If IsNumeric(txtSteps.Text) Then
+        ' steps is a Byte, so txtSteps must hold 0 to 255 to convert. Any other entry sends 0 on
+        ' this tick and resets the box to 10 for the next one.
+        If IsNumeric(txtSteps.Text) AndAlso CDbl(txtSteps.Text) >= 0 AndAlso CDbl(txtSteps.Text) <= 255 Then
             steps = txtSteps.Text
         Else
             steps = 0

@@ -330,25 +330,25 @@ Partial Public Class Form1
         Dim high As Byte
         Dim low As Byte
 
-        If focusmode Then
-            Dim fp = New Profile()
-            fp.DeviceType = "Focuser" 'Set the device type to "Focuser"
+        ' Bad or out-of-range text is reset to 10 before anything is sent, so nothing moves, in
+        ' either mode.
+        If IsNumeric(txtSteps.Text) Then
 
+            If CInt(txtSteps.Text) < 0 Or CInt(txtSteps.Text) > 99 Then
 
-            ' Bad or out-of-range text is reset to 10 before anything is sent, so nothing moves.
-            If IsNumeric(txtSteps.Text) Then
-
-                If CInt(txtSteps.Text) < 0 Or CInt(txtSteps.Text) > 99 Then
-
-                    MessageBox.Show("Please enter a value between 1 and 99", "Mount Hub Pro v4")
-                    txtSteps.Text = 10
-                    Exit Sub
-                End If
-            Else
-                MessageBox.Show("Please enter a numeric value between 1 and 99", "Mount Hub Pro v4")
+                MessageBox.Show("Please enter a value between 1 and 99", "Mount Hub Pro v4")
                 txtSteps.Text = 10
                 Exit Sub
             End If
+        Else
+            MessageBox.Show("Please enter a numeric value between 1 and 99", "Mount Hub Pro v4")
+            txtSteps.Text = 10
+            Exit Sub
+        End If
+
+        If focusmode Then
+            Dim fp = New Profile()
+            fp.DeviceType = "Focuser" 'Set the device type to "Focuser"
             If rdoSteps.Checked Then
 
                 ' The timer is stopped during the move so that the DoEvents in the wait loop
@@ -417,6 +417,7 @@ Partial Public Class Form1
                 If backsteps > 0 Then
                     If oldpos < 0 Or oldpos > 65535 Then
                         MessageBox.Show("Enter a value between 0 and 65535")
+                        lastdir = False : tmrTempHum.Start() ' the motor has moved, so the direction is kept and the poll goes on
                         Exit Sub
                     End If
                     ' The position is split into two bytes: 990 gives high 3 and low 222
@@ -560,23 +561,23 @@ Partial Public Class Form1
         Dim high As Byte
         Dim low As Byte
 
-        If focusmode Then
-            If IsNumeric(txtSteps.Text) Then
+        If IsNumeric(txtSteps.Text) Then
 
 
-                If CInt(txtSteps.Text) < 0 Or CInt(txtSteps.Text) > 99 Then
+            If CInt(txtSteps.Text) < 0 Or CInt(txtSteps.Text) > 99 Then
 
-                    MessageBox.Show("Please Enter a steps value between 1 and 99", "Mount Hub Pro v4")
-                    txtSteps.Text = 10
-                    Exit Sub
-
-                End If
-
-            Else
-                MessageBox.Show("Please enter a numeric value between 1 and 99", "Mount Hub Pro v4")
+                MessageBox.Show("Please Enter a steps value between 1 and 99", "Mount Hub Pro v4")
                 txtSteps.Text = 10
                 Exit Sub
+
             End If
+
+        Else
+            MessageBox.Show("Please enter a numeric value between 1 and 99", "Mount Hub Pro v4")
+            txtSteps.Text = 10
+            Exit Sub
+        End If
+        If focusmode Then
             If rdoSteps.Checked Then
 
 
@@ -637,6 +638,7 @@ Partial Public Class Form1
                 If backsteps > 0 Then
                     If oldpos < 0 Or oldpos > 65535 Then
                         MessageBox.Show("Enter a value between 0 and 65535")
+                        lastdir = True : tmrTempHum.Start() ' the motor has moved, so the direction is kept and the poll goes on
                         Exit Sub
                     End If
                     high = Floor(oldpos / 256)
@@ -669,12 +671,18 @@ Partial Public Class Form1
 
                 stepdelay = 100 - trkSpeed.Value + 5 'speed shows as 5-105 but the cc(axe) thinks its 0-100,so + 5 to those values
                 txtSpeed.Text = stepdelay
-                ' Continuous outward motion waits for 114 before returning. btnFocusOut_MouseUp
-                ' sends the stop.
+                ' Continuous outward motion waits for 114, or a timeout, before returning.
+                ' btnFocusOut_MouseUp sends the stop.
                 fillbuffer(STCONTOUT, stepdelay, rev, 0, 0, 0, 0, 0)
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
                 emptybuffer()
+                tmrTimeout.Interval = 4000
                 While RespCode <> 114
+                    If Timeout Then
+                        Timeout = False
+                        numtimeout += 1
+                        Exit While
+                    End If
                     Application.DoEvents()
                 End While
             End If

@@ -179,7 +179,7 @@ Partial Public Class Form1
                 lblCurrPos.Text = dcpos
                 Application.DoEvents()
             Else
-                txtSpeed.Text = 100 - stepdelay
+                txtSpeed.Text = stepdelay
 
                 fillbuffer(&H37, a, b, stepdelay, reva, 0, 0, 0)
 

@@ -182,7 +182,7 @@ Partial Public Class Form1
             End If
 
             If BufferIn(0) = 68 Then
-                'Response for DC step reset
+                'Response for the outward moving done and new actual step position
                 steppos = BufferIn(1) * 256 + BufferIn(2)
                 RespCode = 68
             End If

@@ -60,6 +60,19 @@ Public Class FocusTests
                      Assert.InRange(stopped, 4900, 4990)
                      frm.tmrTempHum.Interval = 100
                      Wait(Function() frm.lblCurrPos.Text = CStr(stopped), "the position shown")
+
+                     ' A hub that never answers the move out: the wait ends on its timeout.
+                     File.Move(HubFile, HubFile & ".away")
+                     Dim rescued As Boolean
+                     Using rescue As New Windows.Forms.Timer With {.Interval = 8000}
+                         AddHandler rescue.Tick, Sub()
+                                                     rescued = True
+                                                     frm.RespCode = 114
+                                                 End Sub
+                         rescue.Start()
+                         Mouse(frm.btnFocusOut, "MouseDown")
+                     End Using
+                     Assert.False(rescued, "the move out waited past its timeout")
                  End Sub)
     End Sub
 
@@ -92,6 +105,17 @@ Public Class FocusTests
                      frm.txtSteps.Text = "abc"
                      Assert.Equal({"Please enter a numeric value between 1 and 99"}, Answer(Sub() Leave(frm.txtSteps)))
                      Assert.Equal("10", frm.txtSteps.Text)
+
+                     ' The poll sends the step count as one byte.
+                     frm.txtSteps.Text = "300"
+                     frm.tmrTempHum.Interval = 100
+                     Wait(Function() frm.txtSteps.Text = "10", "the poll to reset the step count")
+                     frm.tmrTempHum.Interval = 5000
+
+                     frm.rdoDCMode.Checked = True
+                     frm.txtSteps.Text = "abc"
+                     Assert.Equal({"Please enter a numeric value between 1 and 99"}, Answer(Sub() Mouse(frm.btnFocusIn, "MouseDown")))
+                     Assert.Equal(5000, Hub("dc_position"))
                  End Sub)
     End Sub
 
