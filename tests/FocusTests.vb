@@ -113,8 +113,8 @@ Public Class FocusTests
                      frm.tmrTempHum.Interval = 5000
 
                      frm.rdoDCMode.Checked = True
-                     frm.txtSteps.Text = "abc"
-                     Assert.Equal({"Please enter a numeric value between 1 and 99"}, Answer(Sub() Mouse(frm.btnFocusIn, "MouseDown")))
+                     frm.txtSteps.Text = "300"
+                     Assert.Equal({"Please enter a value between 1 and 99"}, Answer(Sub() Mouse(frm.btnFocusIn, "MouseDown")))
                      Assert.Equal(5000, Hub("dc_position"))
                  End Sub)
     End Sub
