@@ -353,17 +353,16 @@ Partial Public Class Form1
             _outputCount1 = 0
 
             ' Both pipes are registered with the same _vid and _pid values and an 8-byte report,
-            ' so both open the same device. The last argument is 1 for the output pipe and 0 for
-            ' the input pipe.
-            _vid1 = 1240
-            _pid1 = 61378
+            ' so both open the same device. The last argument is the report type of each pipe.
+            _vid1 = VendorID
+            _pid1 = ProductID
             _repID1 = 0
             _repSize1 = 8
-            _register1 = AHid_Register(_OBS_OUT_PIPE, _vid1, _pid1, -1, _repID1, _repSize1, 1)
+            _register1 = AHid_Register(_OBS_OUT_PIPE, _vid1, _pid1, -1, _repID1, _repSize1, AHID_REP_TYPE_INT_OUT)
 
             ' AHid_Find returns 0 when the device is found. Otherwise the pipe is deregistered at
             ' once and its handle set to 0.
-            If AHid_Find(_OBS_OUT_PIPE) = 0 Then
+            If AHid_Find(_OBS_OUT_PIPE) = AHID_OK Then
                 _connected1 = True
                 _attached1 = True
             Else
@@ -374,14 +373,14 @@ Partial Public Class Form1
             End If
 
             _inputCount2 = 0
-            _vid2 = 1240
-            _pid2 = 61378
+            _vid2 = VendorID
+            _pid2 = ProductID
             _repID2 = 0
             _repSize2 = 8
-            _register2 = AHid_Register(_OBS_IN_PIPE, _vid2, _pid2, -1, _repID2, _repSize2, 0)
+            _register2 = AHid_Register(_OBS_IN_PIPE, _vid2, _pid2, -1, _repID2, _repSize2, AHID_REP_TYPE_INT_IN)
 
 
-            If AHid_Find(_OBS_IN_PIPE) = 0 Then
+            If AHid_Find(_OBS_IN_PIPE) = AHID_OK Then
                 _connected2 = True
                 _attached2 = True
             Else

@@ -389,14 +389,12 @@ Partial Public Class Form1
                     firstfocus = False
                 End If
 
-                ' The motor turns the requested steps plus backsteps. The reply awaited is the
-                ' literal 66, which is not tied to STSTEPIN, so changing one means changing the
-                ' other.
+                ' The motor turns the requested steps plus backsteps.
                 fillbuffer(STSTEPIN, stepdelay, 0, CInt(txtSteps.Text) + backsteps, rev, 0, 0, 0)
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                While RespCode <> 66
+                While RespCode <> STSTEPIN
                     If Timeout Then
                         Timeout = False
                         lblTimeoutSrc.Text = "52"
@@ -468,12 +466,12 @@ Partial Public Class Form1
                 stepdelay = trkDCSpeed.Value
                 txtSpeed.Text = stepdelay
                 ' DC commands put the step count in the third slot and the speed in the fourth,
-                ' the reverse of the stepper order. The reply awaited is 55.
+                ' the reverse of the stepper order.
                 fillbuffer(DCSTEPIN, 0, CInt(txtSteps.Text), stepdelay, rev, 0, 0, 0)
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                While RespCode <> 55
+                While RespCode <> DCSTEPIN
                     If Timeout Then
                         Timeout = False
                         lblTimeoutSrc.Text = "53"
@@ -614,14 +612,13 @@ Partial Public Class Form1
                 stepdelay = 100 - trkSpeed.Value + 5 'speed shows as 5-105 but the cc(axe) thinks its 0-100,so + 5 to those values
                 txtSpeed.Text = stepdelay
 
-                ' The stepper outward reply is the literal 68.
                 fillbuffer(STSTEPOUT, stepdelay, 0, CInt(txtSteps.Text) + backsteps, rev, 0, 0, 0) 'premier mouvement avec backlash
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
                 emptybuffer()
 
 
                 tmrTimeout.Interval = 4000
-                While RespCode <> 68
+                While RespCode <> STSTEPOUT
                     If Timeout Then
                         Timeout = False
                         lblTimeoutSrc.Text = "54"
@@ -671,13 +668,13 @@ Partial Public Class Form1
 
                 stepdelay = 100 - trkSpeed.Value + 5 'speed shows as 5-105 but the cc(axe) thinks its 0-100,so + 5 to those values
                 txtSpeed.Text = stepdelay
-                ' Continuous outward motion waits for 114, or a timeout, before returning.
+                ' Continuous outward motion waits for its reply, or a timeout, before returning.
                 ' btnFocusOut_MouseUp sends the stop.
                 fillbuffer(STCONTOUT, stepdelay, rev, 0, 0, 0, 0, 0)
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                While RespCode <> 114
+                While RespCode <> STCONTOUT
                     If Timeout Then
                         Timeout = False
                         numtimeout += 1
@@ -692,12 +689,12 @@ Partial Public Class Form1
                 tmrTempHum.Stop()
                 stepdelay = trkDCSpeed.Value
                 txtSpeed.Text = stepdelay
-                ' The DC outward reply is 56, with the same argument order as DCSTEPIN.
+                ' The DC outward move takes the same argument order as DCSTEPIN.
                 fillbuffer(DCSTEPOUT, 0, CInt(txtSteps.Text), stepdelay, rev, 0, 0, 0)
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                While RespCode <> 56
+                While RespCode <> DCSTEPOUT
                     If Timeout Then
                         Timeout = False
                         lblTimeoutSrc.Text = "55"

@@ -13,7 +13,7 @@ Partial Public Class Form1
         ' Only a 0 result is handled. Any other result drops the report without changing RespCode
         ' or the counter.
         Res = AHid_Read(_OBS_IN_PIPE, Buf, _repSize2, BytesRead)
-        If Res = 0 Then
+        If Res = AHID_OK Then
             ' Buf holds 9 bytes, so _repSize2 must be 9 or less, and BufferIn must be at least
             ' _repSize2 long.
             For i As Integer = 0 To _repSize2 - 1
@@ -340,8 +340,7 @@ Partial Public Class Form1
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
 
-        ' Message 1 is WM_CREATE.
-        If m.Msg = 1 Then
+        If m.Msg = WM_CREATE Then
             Dlg_OnCreate(m)
         End If
         If m.Msg = WM_DEVICECHANGE Then

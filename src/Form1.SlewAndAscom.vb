@@ -110,9 +110,9 @@ Partial Public Class Form1
                 fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
                 fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-                ' &H44 moves to a higher position and &H42 to a lower one. Both carry the delay
-                ' first and then the high and low distance bytes.
-                fillbuffer(&H44, stepdelay, a, b, 0, 0, 0, 0)
+                ' STSTEPOUT moves to a higher position and STSTEPIN to a lower one. Both carry the
+                ' delay first and then the high and low distance bytes.
+                fillbuffer(STSTEPOUT, stepdelay, a, b, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
                 emptybuffer()
@@ -120,7 +120,7 @@ Partial Public Class Form1
                 ' Waits until the hub echoes the command byte in RespCode, or until
                 ' tmrTimeout_Tick raises Timeout. The number in lblTimeoutSrc tells which wait
                 ' gave up, and numtimeout counts these failures.
-                Do Until RespCode = &H44
+                Do Until RespCode = STSTEPOUT
                     If Timeout = True Then
                         Timeout = False
                         lblTimeoutSrc.Text = "59"
@@ -135,12 +135,12 @@ Partial Public Class Form1
                 fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
                 fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-                fillbuffer(&H42, stepdelay, a, b, 0, 0, 0, 0)
+                fillbuffer(STSTEPIN, stepdelay, a, b, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                Do Until RespCode = &H42
+                Do Until RespCode = STSTEPIN
                     If Timeout = True Then
                         Timeout = False
                         lblTimeoutSrc.Text = "60"
@@ -162,12 +162,12 @@ Partial Public Class Form1
 
                 ' DC commands put the distance bytes before the delay and add the reverse flag.
                 ' Stepper commands do not send chkRev.
-                fillbuffer(&H38, a, b, stepdelay, reva, 0, 0, 0)
+                fillbuffer(DCSTEPOUT, a, b, stepdelay, reva, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                Do Until RespCode = &H38
+                Do Until RespCode = DCSTEPOUT
                     If Timeout = True Then
                         Timeout = False
                         lblTimeoutSrc.Text = "61"
@@ -181,12 +181,12 @@ Partial Public Class Form1
             Else
                 txtSpeed.Text = stepdelay
 
-                fillbuffer(&H37, a, b, stepdelay, reva, 0, 0, 0)
+                fillbuffer(DCSTEPIN, a, b, stepdelay, reva, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
-                Do Until RespCode = &H37
+                Do Until RespCode = DCSTEPIN
                     If Timeout = True Then
                         Timeout = False
                         lblTimeoutSrc.Text = "62"
