@@ -17,14 +17,14 @@ Partial Public Class Form1
     ''' Timeout is raised, before the next command goes out.
     ''' </summary>
     Private Sub swiD1_CheckedChanged(sender As Object) Handles swiD1.CheckedChanged
-        Dim reponse As UInteger
+        Dim wrote As UInteger
 
         ' While startup is true the switch only changes on screen, so setting it during load sends
         ' nothing to the hub.
         If Not startup Then
             If swiD1.Checked Then
                 fillbuffer(210, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 ' On timeout the wait gives up, clears the flag, counts it and carries on as if
@@ -44,7 +44,7 @@ Partial Public Class Form1
                 ' Percent to byte: 50% gives 127.5, which CByte rounds to 128, and 100% gives 255.
                 ' A value above 100 would exceed 255 and make CByte throw.
                 fillbuffer(220, CByte(trkDew1.Value * 2.55), 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 220
@@ -61,7 +61,7 @@ Partial Public Class Form1
                 dew1_state = True
             Else
                 fillbuffer(210, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 210
@@ -76,7 +76,7 @@ Partial Public Class Form1
                 ' Power 0 is sent after the 210 command, so switching off also zeroes the stored
                 ' power on the hub side.
                 fillbuffer(220, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 220
@@ -116,10 +116,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub trkDew1_MouseUp(sender As Object, e As MouseEventArgs) Handles trkDew1.MouseUp
         lblDew1.Text = trkDew1.Value & "%"
-        Dim reponse As UInteger
+        Dim wrote As UInteger
         If dew1_state Then
             fillbuffer(220, CByte(trkDew1.Value * 2.55), 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
             While RespCode <> 220
@@ -137,10 +137,10 @@ Partial Public Class Form1
 
     Private Sub trkDew2_MouseUp(sender As Object, e As MouseEventArgs) Handles trkDew2.MouseUp
         lblDew2.Text = trkDew2.Value & "%"
-        Dim reponse As UInteger
+        Dim wrote As UInteger
         If dew2_state Then
             fillbuffer(240, CByte(trkDew2.Value * 2.55), 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
             While RespCode <> 240
@@ -234,12 +234,12 @@ Partial Public Class Form1
     ''' power.
     ''' </summary>
     Private Sub swiD2_CheckedChanged(sender As Object) Handles swiD2.CheckedChanged
-        Dim reponse As UInteger
+        Dim wrote As UInteger
         If Not startup Then
 
             If swiD2.Checked = True Then
                 fillbuffer(230, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 230
@@ -252,7 +252,7 @@ Partial Public Class Form1
                     Application.DoEvents()
                 End While
                 fillbuffer(240, CByte(trkDew2.Value * 2.55), 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 240
@@ -267,7 +267,7 @@ Partial Public Class Form1
                 dew2_state = True
             Else
                 fillbuffer(230, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 230
@@ -280,7 +280,7 @@ Partial Public Class Form1
                     Application.DoEvents()
                 End While
                 fillbuffer(240, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 240
@@ -324,7 +324,7 @@ Partial Public Class Form1
             rev = False
         End If
 
-        Dim reponse As UInteger
+        Dim wrote As UInteger
         RespCode = 0 : Timeout = False ' each wait below ends on this move's own reply or timeout, not on an earlier one
 
         Dim high As Byte
@@ -391,7 +391,7 @@ Partial Public Class Form1
 
                 ' The motor turns the requested steps plus backsteps.
                 fillbuffer(STSTEPIN, stepdelay, 0, CInt(txtSteps.Text) + backsteps, rev, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> STSTEPIN
@@ -423,7 +423,7 @@ Partial Public Class Form1
                     high = Floor(oldpos / 256)
                     low = oldpos - high * 256
                     fillbuffer(62, high, low, 0, 0, 0, 0, 0)
-                    _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                    _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                     emptybuffer()
                     tmrTimeout.Interval = 4000
                     While RespCode <> 62
@@ -455,7 +455,7 @@ Partial Public Class Form1
                 ' Continuous motion starts without waiting for a reply. btnFocusIn_MouseUp sends
                 ' STCONTINBR to stop it.
                 fillbuffer(STCONTIN, stepdelay, rev, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
 
             End If
@@ -468,7 +468,7 @@ Partial Public Class Form1
                 ' DC commands put the step count in the third slot and the speed in the fourth,
                 ' the reverse of the stepper order.
                 fillbuffer(DCSTEPIN, 0, CInt(txtSteps.Text), stepdelay, rev, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> DCSTEPIN
@@ -490,7 +490,7 @@ Partial Public Class Form1
                 stepdelay = trkDCSpeed.Value
                 txtSpeed.Text = stepdelay
                 fillbuffer(DCCONTIN, stepdelay, rev, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
             End If
 
@@ -504,7 +504,7 @@ Partial Public Class Form1
     Private Sub btnFocusIn_MouseUp(sender As Object, e As MouseEventArgs) Handles btnFocusIn.MouseUp
         Application.DoEvents()
 
-        Dim reponse As UInteger
+        Dim wrote As UInteger
 
         If Not contstep Then
 
@@ -513,7 +513,7 @@ Partial Public Class Form1
             If focusmode Then
 
                 fillbuffer(STCONTINBR, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTempHum.Start()
                 ' Sleep blocks the UI thread for 200 ms (100 ms for DC) with both buttons
@@ -524,7 +524,7 @@ Partial Public Class Form1
             Else
 
                 fillbuffer(DCCONTINBR, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTempHum.Start()
                 Thread.Sleep(100)
@@ -552,7 +552,7 @@ Partial Public Class Form1
         End If
 
 
-        Dim reponse As UInteger
+        Dim wrote As UInteger
         RespCode = 0 : Timeout = False ' each wait below ends on this move's own reply or timeout, not on an earlier one
 
 
@@ -613,7 +613,7 @@ Partial Public Class Form1
                 txtSpeed.Text = stepdelay
 
                 fillbuffer(STSTEPOUT, stepdelay, 0, CInt(txtSteps.Text) + backsteps, rev, 0, 0, 0) 'premier mouvement avec backlash
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
 
 
@@ -641,7 +641,7 @@ Partial Public Class Form1
                     high = Floor(oldpos / 256)
                     low = oldpos - high * 256
                     fillbuffer(62, high, low, 0, 0, 0, 0, 0)
-                    _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                    _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                     emptybuffer()
                     tmrTimeout.Interval = 4000
                     While RespCode <> 62
@@ -671,7 +671,7 @@ Partial Public Class Form1
                 ' Continuous outward motion waits for its reply, or a timeout, before returning.
                 ' btnFocusOut_MouseUp sends the stop.
                 fillbuffer(STCONTOUT, stepdelay, rev, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> STCONTOUT
@@ -691,7 +691,7 @@ Partial Public Class Form1
                 txtSpeed.Text = stepdelay
                 ' The DC outward move takes the same argument order as DCSTEPIN.
                 fillbuffer(DCSTEPOUT, 0, CInt(txtSteps.Text), stepdelay, rev, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> DCSTEPOUT
@@ -711,7 +711,7 @@ Partial Public Class Form1
                 stepdelay = trkDCSpeed.Value
                 txtSpeed.Text = stepdelay
                 fillbuffer(DCCONTOUT, stepdelay, rev, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
             End If
 
@@ -723,7 +723,7 @@ Partial Public Class Form1
     Private Sub btnFocusOut_MouseUp(sender As Object, e As MouseEventArgs) Handles btnFocusOut.MouseUp
         Application.DoEvents()
 
-        Dim reponse As UInteger
+        Dim wrote As UInteger
 
         If Not contstep Then
 
@@ -731,7 +731,7 @@ Partial Public Class Form1
             btnFocusOut.Enabled = False
             If focusmode Then
                 fillbuffer(STCONTOUTBR, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTempHum.Start()
                 Thread.Sleep(200)
@@ -739,7 +739,7 @@ Partial Public Class Form1
                 btnFocusOut.Enabled = True
             Else
                 fillbuffer(DCCONTOUTBR, 0, 0, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTempHum.Start()
                 Thread.Sleep(100)
@@ -771,7 +771,7 @@ Partial Public Class Form1
     ''' for DC, and each waits for its own code. Only the stepper path writes the driver profile.
     ''' </summary>
     Private Sub btnPosSet_Click(sender As Object, e As EventArgs) Handles btnPosSet.Click
-        Dim reponse As UInteger
+        Dim wrote As UInteger
 
         Dim high As Integer
         Dim low As Integer
@@ -791,7 +791,7 @@ Partial Public Class Form1
 
             If focusmode Then
                 fillbuffer(62, high, low, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 62
@@ -812,7 +812,7 @@ Partial Public Class Form1
             Else
                 ' The DC path updates only the label.
                 fillbuffer(54, high, low, 0, 0, 0, 0, 0)
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, reponse)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 While RespCode <> 54

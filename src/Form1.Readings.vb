@@ -86,7 +86,7 @@ Partial Public Class Form1
 
         timerrunning = True ' start blocking user form update
 
-        Dim _write2 As UInteger
+        Dim wrote As UInteger
 
         ' Every exchange below sends a command with fillbuffer and AHid_Write, then pumps messages
         ' until RespCode equals the command code or Timeout is set. RespCode must differ from the
@@ -94,7 +94,7 @@ Partial Public Class Form1
         ' it is reset to 0 before the repeated command 75.
         RespCode = 0
         fillbuffer(30, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
         Timeout = False
@@ -153,7 +153,7 @@ Partial Public Class Form1
 
         RespCode = 0
         fillbuffer(74, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
 
         tmrTimeout.Interval = 4000
@@ -184,7 +184,7 @@ Partial Public Class Form1
         channel = False
         fillbuffer(75, 1, 0, 0, 0, 0, 0, 0)
 
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
 
         emptybuffer()
 
@@ -213,7 +213,7 @@ Partial Public Class Form1
         Thread.Sleep(50)
 
         fillbuffer(70, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
 
         tmrTimeout.Interval = 4000
@@ -266,7 +266,7 @@ Partial Public Class Form1
         RespCode = 0
         channel = True
         fillbuffer(75, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -289,7 +289,7 @@ Partial Public Class Form1
         Loop
         System.Threading.Thread.Sleep(50)
         fillbuffer(70, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
 
         tmrTimeout.Interval = 4000
@@ -341,7 +341,7 @@ Partial Public Class Form1
         RespCode = 0
         channel = False
         fillbuffer(75, 1, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -365,7 +365,7 @@ Partial Public Class Form1
 
         System.Threading.Thread.Sleep(50)
         fillbuffer(71, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -412,7 +412,7 @@ Partial Public Class Form1
         RespCode = 0
         channel = True
         fillbuffer(75, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -436,7 +436,7 @@ Partial Public Class Form1
 
         System.Threading.Thread.Sleep(50)
         fillbuffer(71, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -487,7 +487,7 @@ Partial Public Class Form1
             RespCode = 0
             channel = False
             fillbuffer(75, 1, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
 
@@ -509,7 +509,7 @@ Partial Public Class Form1
             Loop
             System.Threading.Thread.Sleep(50)
             fillbuffer(72, 0, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
 
@@ -547,7 +547,7 @@ Partial Public Class Form1
             RespCode = 0
             channel = True
             fillbuffer(75, 0, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
 
@@ -569,7 +569,7 @@ Partial Public Class Form1
             Loop
             System.Threading.Thread.Sleep(50)
             fillbuffer(72, 0, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
 
@@ -607,7 +607,7 @@ Partial Public Class Form1
             RespCode = 0
             channel = False
             fillbuffer(75, 1, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
 
@@ -629,7 +629,7 @@ Partial Public Class Form1
             Loop
             System.Threading.Thread.Sleep(50)
             fillbuffer(73, 0, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
             dew3 = 0.00
@@ -665,7 +665,7 @@ Partial Public Class Form1
         RespCode = 0
         channel = True
         fillbuffer(75, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -688,7 +688,7 @@ Partial Public Class Form1
 
         System.Threading.Thread.Sleep(50)
         fillbuffer(73, 0, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -721,7 +721,7 @@ Partial Public Class Form1
             ' In stepper mode, the step position is copied into both profile position keys on
             ' every tick. In DC mode, it only reaches the label.
             fillbuffer(60, 0, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
 
@@ -750,7 +750,7 @@ Partial Public Class Form1
         Else
 
             fillbuffer(52, 0, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
 
             tmrTimeout.Interval = 4000
@@ -819,7 +819,7 @@ Partial Public Class Form1
         fillbuffer(61, dir, ccon, steps, spd, 0, 0, 0)
         ' These settings are sent on every tick, so changes to the focuser controls reach the hub
         ' within one tick.
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 
@@ -846,7 +846,7 @@ Partial Public Class Form1
 
         ' A timeout on command 130 only adds to numtimeout and leaves lblTimeoutSrc unchanged.
         fillbuffer(130, spd, 0, 0, 0, 0, 0, 0)
-        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, _write2)
+        _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
         emptybuffer()
         tmrTimeout.Interval = 4000
 

@@ -32,7 +32,7 @@ Partial Public Class Form1
         Dim byteslew As Integer = 0
         Dim swi As Boolean
         Dim a, b As Integer
-        Dim speed As UInt32
+        Dim wrote As UInt32
         Dim reva As Boolean
 
         Dim fPro As New Profile
@@ -114,7 +114,7 @@ Partial Public Class Form1
                 ' delay first and then the high and low distance bytes.
                 fillbuffer(STSTEPOUT, stepdelay, a, b, 0, 0, 0, 0)
 
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 ' Waits until the hub echoes the command byte in RespCode, or until
@@ -137,7 +137,7 @@ Partial Public Class Form1
 
                 fillbuffer(STSTEPIN, stepdelay, a, b, 0, 0, 0, 0)
 
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 Do Until RespCode = STSTEPIN
@@ -164,7 +164,7 @@ Partial Public Class Form1
                 ' Stepper commands do not send chkRev.
                 fillbuffer(DCSTEPOUT, a, b, stepdelay, reva, 0, 0, 0)
 
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 Do Until RespCode = DCSTEPOUT
@@ -183,7 +183,7 @@ Partial Public Class Form1
 
                 fillbuffer(DCSTEPIN, a, b, stepdelay, reva, 0, 0, 0)
 
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, speed)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 Do Until RespCode = DCSTEPIN
@@ -306,14 +306,14 @@ Partial Public Class Form1
     Private Sub swiD3_CheckedChanged(sender As Object) Handles swiD3.CheckedChanged
         If startup = False Then
             Dim i As Integer
-            Dim j As UInt32
+            Dim wrote As UInt32
             If swiD3.Checked = True Then
                 ' The hub takes half the percentage. Integer assignment rounds halves to even, so
                 ' 75% sends 38 and 65% sends 32.
                 i = trkDew3.Value / 2
                 fillbuffer(&HFA, i, 0, 0, 0, 0, 0, 0)
 
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, j)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 Do Until RespCode = &HFA
@@ -330,8 +330,7 @@ Partial Public Class Form1
                 ' Off sends level 0 with the same command byte; the wait matches on &HFA either
                 ' way.
                 fillbuffer(&HFA, 0, 0, 0, 0, 0, 0, 0)
-                Dim h As UInt32
-                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, h)
+                _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
                 tmrTimeout.Interval = 4000
                 Do Until RespCode = &HFA
@@ -355,11 +354,11 @@ Partial Public Class Form1
     Private Sub trkDew3_MouseUp(sender As Object, e As MouseEventArgs) Handles trkDew3.MouseUp
         lblDew3.Text = trkDew3.Value & "%"
         Dim i As Integer
-        Dim j As UInt32
+        Dim wrote As UInt32
         If swiD3.Checked = True Then
             i = trkDew3.Value / 2
             fillbuffer(&HFA, i, 0, 0, 0, 0, 0, 0)
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, j)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
             Do Until RespCode = &HFA
@@ -374,8 +373,7 @@ Partial Public Class Form1
             dew3_state = True
         Else
             fillbuffer(&HFA, 0, 0, 0, 0, 0, 0, 0)
-            Dim h As UInt32
-            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, h)
+            _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
             emptybuffer()
             tmrTimeout.Interval = 4000
             Do Until RespCode = &HFA
