@@ -29,9 +29,9 @@ Partial Public Class Form1
     ''' reverse flag and leaves the profile alone.
     ''' </summary>
     Private Sub slewtostep(newpos As Integer)
-        Dim byteslew As Integer = 0
-        Dim swi As Boolean
-        Dim a, b As Integer
+        Dim distance As Integer = 0
+        Dim outward As Boolean
+        Dim high, low As Integer
         Dim wrote As UInt32
         Dim reva As Boolean
 
@@ -58,37 +58,37 @@ Partial Public Class Form1
                 Exit Sub
             End If
             If newpos > steppos Then
-                byteslew = newpos - steppos
-                swi = True
+                distance = newpos - steppos
+                outward = True
             End If
             If newpos < steppos Then
-                byteslew = steppos - newpos
-                swi = False
+                distance = steppos - newpos
+                outward = False
             End If
         Else
             If newpos = dcpos Then
                 Exit Sub
             End If
             If newpos > dcpos Then
-                byteslew = newpos - dcpos
-                swi = True
+                distance = newpos - dcpos
+                outward = True
             End If
             If newpos < dcpos Then
-                byteslew = dcpos - newpos
-                swi = False
+                distance = dcpos - newpos
+                outward = False
             End If
         End If
 
         'Value higher than 255 must be divied
-        If byteslew <= 255 Then
-            a = 0
-            b = byteslew
+        If distance <= 255 Then
+            high = 0
+            low = distance
 
         Else
-            ' Splits the distance into high and low bytes, e.g. 1000 steps gives a = 3 and b = 232
-            ' (3 * 256 + 232). The 0-65535 check keeps a within one byte.
-            a = Math.Floor(byteslew / 256)
-            b = byteslew - a * 256
+            ' Splits the distance into high and low bytes, e.g. 1000 steps gives high 3 and low 232
+            ' (3 * 256 + 232). The 0-65535 check keeps high within one byte.
+            high = Math.Floor(distance / 256)
+            low = distance - high * 256
         End If
 
         ' The wait loops below pump DoEvents, so this timer could tick in the middle of a move; it
@@ -106,13 +106,13 @@ Partial Public Class Form1
             ' S_CPOS and S_APOS are both set to the target before the move. tmr_ascom_focus_Tick
             ' slews whenever they differ, so equal values keep it from starting a second move.
             fPro.WriteValue(s_csDriverID_stepper, "S_Moving", "True")
-            If swi = True Then
+            If outward = True Then
                 fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
                 fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
                 ' STSTEPOUT moves to a higher position and STSTEPIN to a lower one. Both carry the
                 ' delay first and then the high and low distance bytes.
-                fillbuffer(STSTEPOUT, stepdelay, a, b, 0, 0, 0, 0)
+                fillbuffer(STSTEPOUT, stepdelay, high, low, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
@@ -135,7 +135,7 @@ Partial Public Class Form1
                 fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
                 fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-                fillbuffer(STSTEPIN, stepdelay, a, b, 0, 0, 0, 0)
+                fillbuffer(STSTEPIN, stepdelay, high, low, 0, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
@@ -157,12 +157,12 @@ Partial Public Class Form1
             ' Code not for ASCOM
             stepdelay = 100 - trkSpeed.Value + 5
 
-            If swi = True Then
+            If outward = True Then
                 txtSpeed.Text = stepdelay
 
                 ' DC commands put the distance bytes before the delay and add the reverse flag.
                 ' Stepper commands do not send chkRev.
-                fillbuffer(DCSTEPOUT, a, b, stepdelay, reva, 0, 0, 0)
+                fillbuffer(DCSTEPOUT, high, low, stepdelay, reva, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
@@ -181,7 +181,7 @@ Partial Public Class Form1
             Else
                 txtSpeed.Text = stepdelay
 
-                fillbuffer(DCSTEPIN, a, b, stepdelay, reva, 0, 0, 0)
+                fillbuffer(DCSTEPIN, high, low, stepdelay, reva, 0, 0, 0)
 
                 _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)
                 emptybuffer()
