@@ -72,7 +72,7 @@ Partial Class Form1
         Me.grpPwr1 = New Mount_Hub_Pro_V4.NSGroupBox()
         Me.chkLim1 = New Mount_Hub_Pro_V4.NSCheckBox()
         Me.Label10 = New System.Windows.Forms.Label()
-        Me.lbllim1w = New System.Windows.Forms.Label()
+        Me.lbllimw1 = New System.Windows.Forms.Label()
         Me.btn_Timer1 = New Mount_Hub_Pro_V4.NSButton()
         Me.lblmm1 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -85,7 +85,7 @@ Partial Class Form1
         Me.TabPage3 = New System.Windows.Forms.TabPage()
         Me.btn_Dewstartup = New Mount_Hub_Pro_V4.NSButton()
         Me.grpDew3 = New Mount_Hub_Pro_V4.NSGroupBox()
-        Me.brn_dew3_100 = New Mount_Hub_Pro_V4.NSButton()
+        Me.btn_dew3_100 = New Mount_Hub_Pro_V4.NSButton()
         Me.btn_dew3_75 = New Mount_Hub_Pro_V4.NSButton()
         Me.btn_dew3_50 = New Mount_Hub_Pro_V4.NSButton()
         Me.btn_dew3_25 = New Mount_Hub_Pro_V4.NSButton()
@@ -901,7 +901,7 @@ Partial Class Form1
         '
         Me.grpPwr1.Controls.Add(Me.chkLim1)
         Me.grpPwr1.Controls.Add(Me.Label10)
-        Me.grpPwr1.Controls.Add(Me.lbllim1w)
+        Me.grpPwr1.Controls.Add(Me.lbllimw1)
         Me.grpPwr1.Controls.Add(Me.btn_Timer1)
         Me.grpPwr1.Controls.Add(Me.lblmm1)
         Me.grpPwr1.Controls.Add(Me.Label4)
@@ -939,16 +939,16 @@ Partial Class Form1
         Me.Label10.TabIndex = 10
         Me.Label10.Text = "A"
         '
-        'lbllim1w
+        'lbllimw1
         '
-        Me.lbllim1w.AutoSize = True
-        Me.lbllim1w.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "LP1", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.lbllim1w.ForeColor = System.Drawing.Color.SteelBlue
-        Me.lbllim1w.Location = New System.Drawing.Point(101, 111)
-        Me.lbllim1w.Name = "lbllim1w"
-        Me.lbllim1w.Size = New System.Drawing.Size(31, 21)
-        Me.lbllim1w.TabIndex = 7
-        Me.lbllim1w.Text = My.MySettings.Default.LP1
+        Me.lbllimw1.AutoSize = True
+        Me.lbllimw1.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "LP1", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.lbllimw1.ForeColor = System.Drawing.Color.SteelBlue
+        Me.lbllimw1.Location = New System.Drawing.Point(101, 111)
+        Me.lbllimw1.Name = "lbllimw1"
+        Me.lbllimw1.Size = New System.Drawing.Size(31, 21)
+        Me.lbllimw1.TabIndex = 7
+        Me.lbllimw1.Text = My.MySettings.Default.LP1
         '
         'btn_Timer1
         '
@@ -1067,7 +1067,7 @@ Partial Class Form1
         '
         'grpDew3
         '
-        Me.grpDew3.Controls.Add(Me.brn_dew3_100)
+        Me.grpDew3.Controls.Add(Me.btn_dew3_100)
         Me.grpDew3.Controls.Add(Me.btn_dew3_75)
         Me.grpDew3.Controls.Add(Me.btn_dew3_50)
         Me.grpDew3.Controls.Add(Me.btn_dew3_25)
@@ -1084,13 +1084,13 @@ Partial Class Form1
         Me.grpDew3.TabIndex = 1
         Me.grpDew3.Title = "Dew Port 3"
         '
-        'brn_dew3_100
+        'btn_dew3_100
         '
-        Me.brn_dew3_100.Location = New System.Drawing.Point(339, 58)
-        Me.brn_dew3_100.Name = "brn_dew3_100"
-        Me.brn_dew3_100.Size = New System.Drawing.Size(40, 20)
-        Me.brn_dew3_100.TabIndex = 20
-        Me.brn_dew3_100.Text = "100%"
+        Me.btn_dew3_100.Location = New System.Drawing.Point(339, 58)
+        Me.btn_dew3_100.Name = "btn_dew3_100"
+        Me.btn_dew3_100.Size = New System.Drawing.Size(40, 20)
+        Me.btn_dew3_100.TabIndex = 20
+        Me.btn_dew3_100.Text = "100%"
         '
         'btn_dew3_75
         '

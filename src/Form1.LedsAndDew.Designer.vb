@@ -1,7 +1,7 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lbllim1w As Label
+    Friend WithEvents lbllimw1 As Label
     Friend WithEvents btn_Timer1 As NSButton
     Friend WithEvents lblmm1 As Label
     Friend WithEvents Label4 As Label

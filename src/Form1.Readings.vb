@@ -248,7 +248,7 @@ Partial Public Class Form1
         ' turns the LED orange above 1.8 and unchecks the port above 2.0. The limit comes from the
         ' label text, so it is the one-decimal value shown.
         If chkLim1.Checked = True Then
-            lim1_val = lbllim1w.Text
+            lim1_val = lbllimw1.Text
             If curr1 > (lim1_val * 0.9) Then
                 ledlim1.FillColor = Color.Orange
             Else
@@ -901,7 +901,7 @@ Partial Public Class Form1
     End Sub
 
     'row 1 limit wattage
-    Private Sub lbllim1w_MouseWheel(sender As Object, e As MouseEventArgs) Handles lbllim1w.MouseWheel
+    Private Sub lbllim1w_MouseWheel(sender As Object, e As MouseEventArgs) Handles lbllimw1.MouseWheel
         ' A wheel notch reports a Delta of 120, so each notch moves the limit by 0.1. The value is
         ' kept within 0 to 5.
         If e.Delta > 0 Then
@@ -913,14 +913,14 @@ Partial Public Class Form1
         If limw1 < 0 Then limw1 = 0
         If limw1 > 5 Then limw1 = 5
 
-        lbllim1w.Text = Format(limw1, "0.0")
+        lbllimw1.Text = Format(limw1, "0.0")
 
     End Sub
     ''' <summary>
     ''' Right click raises the limit by 0.1 and left click lowers it, within the same 0 to 5 range.
     ''' The label text is what the tick compares against.
     ''' </summary>
-    Private Sub lbllim1w_MouseClick(sender As Object, e As MouseEventArgs) Handles lbllim1w.MouseClick
+    Private Sub lbllim1w_MouseClick(sender As Object, e As MouseEventArgs) Handles lbllimw1.MouseClick
 
         If e.Button = MouseButtons.Right Then
             limw1 += 0.1
@@ -933,7 +933,7 @@ Partial Public Class Form1
             If limw1 < 0 Then limw1 = 0
 
         End If
-        lbllim1w.Text = Format(limw1, "0.0")
+        lbllimw1.Text = Format(limw1, "0.0")
     End Sub
     ''' <summary>
     ''' This works the same as row 1, for port 2.

@@ -251,7 +251,7 @@ Partial Public Class Form1
     Friend WithEvents btn_dew2_50 As NSButton
     Friend WithEvents btn_dew2_25 As NSButton
     Friend WithEvents btn_d2_0 As NSButton
-    Friend WithEvents brn_dew3_100 As NSButton
+    Friend WithEvents btn_dew3_100 As NSButton
     Friend WithEvents btn_dew3_75 As NSButton
     Friend WithEvents btn_dew3_50 As NSButton
     Friend WithEvents btn_dew3_25 As NSButton

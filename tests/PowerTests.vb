@@ -61,8 +61,8 @@ Public Class PowerTests
         Hub("port1") = 1
         Hub("port1_amps") = 1.9
         OnConnected(Sub(frm)
-                        Mouse(frm.lbllim1w, "MouseWheel", delta:=2400)
-                        Assert.Equal("2.0", frm.lbllim1w.Text)
+                        Mouse(frm.lbllimw1, "MouseWheel", delta:=2400)
+                        Assert.Equal("2.0", frm.lbllimw1.Text)
                         frm.chkLim1.Checked = True
                         frm.tmrTempHum.Interval = 100
                         Wait(Function() frm.ledlim1.FillColor = Color.Orange, "the warning")

@@ -23,8 +23,8 @@ Public Class SettingsTests
                         frm.txtBack.Text = "7"
                         frm.txtPre1.Text = "4321"
 
-                        ShowTab(frm.lbllim1w)
-                        Mouse(frm.lbllim1w, "MouseClick", MouseButtons.Right)
+                        ShowTab(frm.lbllimw1)
+                        Mouse(frm.lbllimw1, "MouseClick", MouseButtons.Right)
                         frm.chkLim1.Checked = True
                         Mouse(frm.lblhh1, "MouseClick", MouseButtons.Right)
 
