@@ -312,8 +312,7 @@ Partial Public Class Form1
         BufferOut(5) = b6
         BufferOut(6) = b7
         BufferOut(7) = b8
-        Dim a As Boolean = True
-        Return a
+        Return True
 
     End Function
 
@@ -348,7 +347,6 @@ Partial Public Class Form1
             ' The sleep blocks the UI thread for 50 ms. The DoEvents just before it lets
             ' "Connecting" paint first.
             Threading.Thread.Sleep(50) ' Give the MHP time to connect
-            Dim inputbuffer As Byte() = New Byte(8) {}
 
             _outputCount1 = 0
 
@@ -703,7 +701,7 @@ Partial Public Class Form1
             conform.WriteValue(s_csDriverID_stepper, "S_APOS", conform.GetValue(s_csDriverID_stepper, "S_CPOS")) 'If the ascom value is assumed to be current.
 
             'We need to test and see if the ASCOM dirver is connected when MHP starts, if it is not then we need to set the value to false or it will cause the switch and other ascoms not to initialise 
-            If CStr(conform.GetValue(s_csDriverID_stepper, "S_AscomConnect_Focus")) = "True" Then
+            If conform.GetValue(s_csDriverID_stepper, "S_AscomConnect_Focus") = "True" Then
                 'Need to pop up an input box to see if we are actually connected, occasionally MHP thinks it is connected but it isn't
                 If MessageBox.Show("MHP thinks ASCOM Focus driver is connected.  Is this the case?!", AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
                     ' Only a "No" answer clears the stored flag; "Yes" leaves the profile as found.
@@ -713,7 +711,7 @@ Partial Public Class Form1
 
             conform.DeviceType = "Switch"
             'Need to pop up an input box to see if we are actually connected, occasionally MHP thinks it is connected but it isn't
-            If CStr(conform.GetValue(s_csDriverID_switch, "S_AscomConnect_Switch")) = "True" Then
+            If conform.GetValue(s_csDriverID_switch, "S_AscomConnect_Switch") = "True" Then
                 ' Same as for the focuser: only "No" writes "False".
                 If MessageBox.Show("MHP thinks ASCOM Switch driver is connected.  Is this the case?!", AppName, MessageBoxButtons.YesNo) = DialogResult.No Then
                     'Actually we were just wrong about switch ascom connection, and it's currently false

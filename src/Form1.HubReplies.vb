@@ -83,7 +83,7 @@ Partial Public Class Form1
 
                 ' The temperature word is low byte first (index 1 low, index 2 high), the opposite
                 ' byte order from the position, voltage and current replies.
-                temp = CSng(BufferIn(1) + BufferIn(2) * 256)
+                temp = BufferIn(1) + BufferIn(2) * 256
 
                 ' Bit 15 set marks a negative two's-complement reading, so the magnitude is 65536
                 ' minus the raw value. For example, raw 0xFF5E (65374) gives a magnitude of 162,

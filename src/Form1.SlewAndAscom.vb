@@ -500,9 +500,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil1.Text)
-        If x > 5 Then
+        If Len(txtFil1.Text) > 5 Then
             txtFil1.Text = Microsoft.VisualBasic.Left(txtFil1.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -513,9 +511,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil2.Text)
-        If x > 5 Then
+        If Len(txtFil2.Text) > 5 Then
             txtFil2.Text = Microsoft.VisualBasic.Left(txtFil2.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -526,9 +522,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil3.Text)
-        If x > 5 Then
+        If Len(txtFil3.Text) > 5 Then
             txtFil3.Text = Microsoft.VisualBasic.Left(txtFil3.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -539,9 +533,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil4.Text)
-        If x > 5 Then
+        If Len(txtFil4.Text) > 5 Then
             txtFil4.Text = Microsoft.VisualBasic.Left(txtFil4.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -552,9 +544,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil5.Text)
-        If x > 5 Then
+        If Len(txtFil5.Text) > 5 Then
             txtFil5.Text = Microsoft.VisualBasic.Left(txtFil5.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -565,9 +555,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil6.Text)
-        If x > 5 Then
+        If Len(txtFil6.Text) > 5 Then
             txtFil6.Text = Microsoft.VisualBasic.Left(txtFil6.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -578,9 +566,7 @@ Partial Public Class Form1
 
         ' Filter name error trap routine
 
-        Dim x As Integer
-        x = Len(txtFil7.Text)
-        If x > 5 Then
+        If Len(txtFil7.Text) > 5 Then
             txtFil7.Text = Microsoft.VisualBasic.Left(txtFil7.Text, 5)
             Me.Invalidate()
             My.Settings.Save()
@@ -634,8 +620,7 @@ Partial Public Class Form1
 
         Dim cpos As Integer = P.GetValue(s_csDriverID_stepper, "S_CPOS")
         Dim apos As Integer = P.GetValue(s_csDriverID_stepper, "S_APOS") 'Get the aposition from the driver in ASCOM
-        Dim tcomp As String = ""
-        tcomp = P.GetValue(s_csDriverID_stepper, "TempComp") 'Get the status the temp comp from the driver in ASCOM
+        Dim tcomp As String = P.GetValue(s_csDriverID_stepper, "TempComp") 'Get the status the temp comp from the driver in ASCOM
 
         'Slew to the new position required
         If cpos <> apos Then

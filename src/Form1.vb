@@ -38,10 +38,10 @@ Partial Public Class Form1
     Dim power2_state As Boolean
     Dim power3_state As Boolean
     Dim power4_state As Boolean
-    Dim channel As [Boolean]
-    Dim dew1_state As [Boolean]
-    Dim dew2_state As [Boolean]
-    Dim dew3_state As [Boolean]
+    Dim channel As Boolean
+    Dim dew1_state As Boolean
+    Dim dew2_state As Boolean
+    Dim dew3_state As Boolean
     Dim hh1 As Integer
     Dim hh2 As Integer
     Dim hh3 As Integer
@@ -56,14 +56,14 @@ Partial Public Class Form1
     Dim limw2 As Single
     Dim limw3 As Single
     Dim limw4 As Single
-    Dim timer1_state As [Boolean]
-    Dim timer2_state As [Boolean]
-    Dim timer3_state As [Boolean]
-    Dim timer4_state As [Boolean]
-    Dim lim1_state As [Boolean]
-    Dim lim2_state As [Boolean]
-    Dim lim3_state As [Boolean]
-    Dim lim4_state As [Boolean]
+    Dim timer1_state As Boolean
+    Dim timer2_state As Boolean
+    Dim timer3_state As Boolean
+    Dim timer4_state As Boolean
+    Dim lim1_state As Boolean
+    Dim lim2_state As Boolean
+    Dim lim3_state As Boolean
+    Dim lim4_state As Boolean
     Dim timer1_per As Integer
     Dim timer2_per As Integer
     Dim timer3_per As Integer
@@ -78,11 +78,11 @@ Partial Public Class Form1
     ''' only compiles with Option Strict Off.
     ''' </summary>
     Dim focusmode
-    Dim contstep As [Boolean]
+    Dim contstep As Boolean
     Dim firmwarerev As String
 
 
-    Dim lastdir As [Boolean]
+    Dim lastdir As Boolean
     Dim backsteps As Integer
     Dim oldpos As Integer
 
