@@ -9,18 +9,6 @@ Imports Microsoft.VisualBasic.PowerPacks
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "AHid Imports"
-
-
-#End Region
-
-#Region "variable declarations"
-
-#End Region
-
-#Region "ASCOM stepper settings"
-#End Region
-
 #Region "Slew to Step"
 
     ''' <summary>
@@ -709,7 +697,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Enables the same controls that enable_focus enables; both lists have to match.
     ''' </summary>
-    Private Sub disable_focus()             '#5 disable the whole focus area
+    Private Sub disable_focus()             ' disable the whole focus area
 
         btnFocusIn.Enabled = False
         btnFocusOut.Enabled = False
@@ -732,7 +720,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub enable_focus()             '#5 enable the whole focus area
+    Private Sub enable_focus()             ' enable the whole focus area
 
         btnFocusIn.Enabled = True
         btnFocusOut.Enabled = True
