@@ -214,7 +214,7 @@ Partial Public Class Form1
         lblDew3.Text = "75%"
     End Sub
 
-    Private Sub brn_dew3_100_Click(sender As Object, e As EventArgs) Handles btn_dew3_100.Click
+    Private Sub btn_dew3_100_Click(sender As Object, e As EventArgs) Handles btn_dew3_100.Click
         trkDew3.Value = 100
         If swiD3.Checked Then trkDew3_MouseUp(trkDew3, Nothing) Else swiD3.Checked = True
         lblDew3.Text = "100%"

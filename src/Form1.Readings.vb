@@ -901,7 +901,7 @@ Partial Public Class Form1
     End Sub
 
     'row 1 limit wattage
-    Private Sub lbllim1w_MouseWheel(sender As Object, e As MouseEventArgs) Handles lbllimw1.MouseWheel
+    Private Sub lbllimw1_MouseWheel(sender As Object, e As MouseEventArgs) Handles lbllimw1.MouseWheel
         ' A wheel notch reports a Delta of 120, so each notch moves the limit by 0.1. The value is
         ' kept within 0 to 5.
         If e.Delta > 0 Then
@@ -920,7 +920,7 @@ Partial Public Class Form1
     ''' Right click raises the limit by 0.1 and left click lowers it, within the same 0 to 5 range.
     ''' The label text is what the tick compares against.
     ''' </summary>
-    Private Sub lbllim1w_MouseClick(sender As Object, e As MouseEventArgs) Handles lbllimw1.MouseClick
+    Private Sub lbllimw1_MouseClick(sender As Object, e As MouseEventArgs) Handles lbllimw1.MouseClick
 
         If e.Button = MouseButtons.Right Then
             limw1 += 0.1
