@@ -782,17 +782,17 @@ Partial Public Class Form1
         ' those waits.
         timerrunning = False 'user form can now update itself
 
-        Dim dir As Byte
+        Dim mode As Byte
         Dim spd As Byte
         Dim steps As Byte
         Dim ccon As Byte
 
-        ' dir is 0 when DC mode is selected and 1 otherwise. ccon is 0, with contstep False, when
+        ' mode is 0 when DC mode is selected and 1 otherwise. ccon is 0, with contstep False, when
         ' rdoCont is checked.
         If rdoDCMode.Checked = True Then
-            dir = 0
+            mode = 0
         Else
-            dir = 1
+            mode = 1
         End If
 
         If rdoCont.Checked = True Then
@@ -816,7 +816,7 @@ Partial Public Class Form1
         spd = trkSpeed.Value()
 
         'send stepper focuser size continuous settings
-        fillbuffer(61, dir, ccon, steps, spd, 0, 0, 0)
+        fillbuffer(61, mode, ccon, steps, spd, 0, 0, 0)
         ' These settings are sent on every tick, so changes to the focuser controls reach the hub
         ' within one tick.
         _write1 = AHid_Write(_OBS_OUT_PIPE, BufferOut, _repSize1, wrote)

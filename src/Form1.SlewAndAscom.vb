@@ -200,16 +200,16 @@ Partial Public Class Form1
     Private Sub btnGo1_Click(sender As Object, e As EventArgs) Handles btnGo1.Click
         Dim fPro As New Profile
         fPro.DeviceType = "Focuser"
-        Dim c1 As Integer
+        Dim newpos As Integer
         ' Connect to the current Pro via ASCOM to set the step position
 
         If IsNumeric(txtPre1.Text) Then
-            c1 = txtPre1.Text
+            newpos = txtPre1.Text
 
-            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", c1)
-            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", c1)
+            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
+            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-            slewtostep(c1)
+            slewtostep(newpos)
 
         End If
 
@@ -218,16 +218,16 @@ Partial Public Class Form1
     Private Sub btnGo2_Click(sender As Object, e As EventArgs) Handles btnGo2.Click
         Dim fPro As New Profile
         fPro.DeviceType = "Focuser"
-        Dim c1 As Integer
+        Dim newpos As Integer
         ' Connect to the current Pro via ASCOM to set the step position
 
         If IsNumeric(txtPre2.Text) Then
-            c1 = txtPre2.Text
+            newpos = txtPre2.Text
 
-            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", c1)
-            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", c1)
+            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
+            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-            slewtostep(c1)
+            slewtostep(newpos)
 
         End If
 
@@ -236,16 +236,16 @@ Partial Public Class Form1
     Private Sub btnGo3_Click(sender As Object, e As EventArgs) Handles btnGo3.Click
         Dim fPro As New Profile
         fPro.DeviceType = "Focuser"
-        Dim c1 As Integer
+        Dim newpos As Integer
         ' Connect to the current Pro via ASCOM to set the step position
 
         If IsNumeric(txtPre3.Text) Then
-            c1 = txtPre3.Text
+            newpos = txtPre3.Text
 
-            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", c1)
-            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", c1)
+            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
+            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-            slewtostep(c1)
+            slewtostep(newpos)
 
         End If
 
@@ -254,16 +254,16 @@ Partial Public Class Form1
     Private Sub btnGo4_Click(sender As Object, e As EventArgs) Handles btnGo4.Click
         Dim fPro As New Profile
         fPro.DeviceType = "Focuser"
-        Dim c1 As Integer
+        Dim newpos As Integer
         ' Connect to the current Pro via ASCOM to set the step position
 
         If IsNumeric(txtPre4.Text) Then
-            c1 = txtPre4.Text
+            newpos = txtPre4.Text
 
-            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", c1)
-            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", c1)
+            fPro.WriteValue(s_csDriverID_stepper, "S_CPOS", newpos)
+            fPro.WriteValue(s_csDriverID_stepper, "S_APOS", newpos)
 
-            slewtostep(c1)
+            slewtostep(newpos)
 
         End If
 
